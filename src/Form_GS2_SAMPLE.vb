@@ -161,7 +161,7 @@ Public Class Form_GS2_SAMPLE
             Catch ex As FVIL.CFviException
                 MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Catch ex As Exception
-                MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                MessageBox.Show(String.Format("ErrorCode={0}", m_video.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
 
         Else

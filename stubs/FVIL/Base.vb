@@ -11,6 +11,7 @@ Namespace FVIL
         ERR_INVALID_PARAM
         ERR_IMAGE_EMPTY
         ERR_PATTERN_SIZE
+        ERR_DEVICE_CLOSED
     End Enum
 
     Public Enum PixelMode

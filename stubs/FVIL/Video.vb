@@ -73,6 +73,7 @@ Namespace FVIL.Video
         Friend m_type As DeviceType
         Friend m_file As String
         Friend ReadOnly m_frame As New CFviImage
+        Private m_closed As Boolean
 
         Public ReadOnly Property DeviceType As DeviceType
             Get
@@ -91,10 +92,12 @@ Namespace FVIL.Video
         End Sub
 
         Public Sub GrabImageSync(image As CFviImage)
+            If m_closed Then Throw New CFviException(ErrorCode.ERR_DEVICE_CLOSED, "GrabImageSync")
             File.Function.LoadImageFile(m_file, image, PixelMode.PIXELMODE_8U)
         End Sub
 
         Public Sub Close()
+            m_closed = True
         End Sub
     End Class
 

@@ -50,12 +50,16 @@ Friend Module Ui
                     known.Add(f)
                     Opened.Add(f)
                     If queue.Count = 0 Then Continue For
-                    Try
-                        queue.Dequeue()(f)
-                    Catch ex As Exception
-                        failure = ex
-                        f.Close()
-                    End Try
+                    ' Handled after this tick, so that a dialog which the handler opens is answered too.
+                    Dim handler As Action(Of Form) = queue.Dequeue()
+                    f.BeginInvoke(Sub()
+                                      Try
+                                          handler(f)
+                                      Catch ex As Exception
+                                          failure = ex
+                                          f.Close()
+                                      End Try
+                                  End Sub)
                 Next
                 If Date.Now - started > TimeSpan.FromSeconds(30) Then
                     ' A dialog that no handler closes would hold the test for ever.
@@ -86,9 +90,9 @@ Friend Module Ui
 
     ''' <summary>
     ''' The main form as the program makes it, shown, then set up as its Shown handler does once the
-    ''' licence is granted: the settings-file dialog goes to browse, then the view gets the image and overlay.
+    ''' licence is granted: the dialogs that open go to browse in turn, then the view gets the image and overlay.
     ''' </summary>
-    Function OpenMain(browse As Action(Of Form)) As Form_GS2_SAMPLE
+    Function OpenMain(ParamArray browse As Action(Of Form)()) As Form_GS2_SAMPLE
         Dim form As New Form_GS2_SAMPLE
         Dim shown As MethodInfo = GetType(Form_GS2_SAMPLE).GetMethod("formMain_Shown", Members)
         GetType(Form).GetEvent("Shown").RemoveEventHandler(form, [Delegate].CreateDelegate(GetType(EventHandler), form, shown))
@@ -148,8 +152,10 @@ Friend Module Ui
         Find(Of Button)(parent, name).PerformClick()
     End Sub
 
+    ''' <summary>A private field, or a property such as a control that is no longer on the form.</summary>
     Function Field(Of T)(owner As Object, name As String) As T
-        Return DirectCast(owner.GetType().GetField(name, Members).GetValue(owner), T)
+        Dim f As FieldInfo = owner.GetType().GetField(name, Members)
+        Return DirectCast(If(f IsNot Nothing, f.GetValue(owner), owner.GetType().GetProperty(name, Members).GetValue(owner)), T)
     End Function
 
     Sub Call_(owner As Object, name As String)
