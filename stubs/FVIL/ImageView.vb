@@ -18,6 +18,7 @@ Namespace FVIL.Forms
 
         Private m_image As CFviImage
         Private m_dragStart As CFviPoint
+        Private m_dragLast As CFviPoint
         Private m_pointer As CFviPoint
 
         Public Property Display As New CFviDisplay
@@ -118,6 +119,7 @@ Namespace FVIL.Forms
             Dim p As CFviPoint = ToImage(e)
             If e.Button = MouseButtons.Left Then
                 m_dragStart = p
+                m_dragLast = p
                 PaintMask(p)
             ElseIf e.Button = MouseButtons.Right AndAlso Display.OverlayPatternRegist.Active Then
                 Display.OverlayPatternRegist.CenterMark.X = p.X
@@ -132,7 +134,12 @@ Namespace FVIL.Forms
             m_pointer = ToImage(e)
             If m_dragStart IsNot Nothing Then
                 Drag(m_pointer)
-                PaintMask(m_pointer)
+                ' The stroke is painted along the whole way from the last place.
+                Dim steps As Integer = CInt(Math.Max(Math.Abs(m_pointer.X - m_dragLast.X), Math.Abs(m_pointer.Y - m_dragLast.Y)))
+                For i As Integer = 1 To steps
+                    PaintMask(New CFviPoint(Math.Round(m_dragLast.X + (m_pointer.X - m_dragLast.X) * i / steps), Math.Round(m_dragLast.Y + (m_pointer.Y - m_dragLast.Y) * i / steps)))
+                Next
+                m_dragLast = m_pointer
             End If
             Invalidate()
         End Sub

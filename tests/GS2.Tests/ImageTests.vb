@@ -14,17 +14,10 @@ Public Class ImageTests
         Return Ui.Find(Of FVIL.Forms.CFviImageView)(form, "CFviImageView1")
     End Function
 
-    ''' <summary>The main form in file mode with the picture loaded through LoadFile.</summary>
-    Private Shared Function Loaded(path As String) As Form_GS2_SAMPLE
-        Dim form As Form_GS2_SAMPLE = Ui.OpenMain(AddressOf Ui.UseFile)
-        Ui.WithDialogs(Sub() Ui.Click(form, "buttonLoadImageFile"), Ui.Choose(path))
-        Return form
-    End Function
-
     <Fact>
     Public Sub LoadFileShowsThePictureInColour()
         Ui.Run(Sub()
-                   Using shot As Bitmap = Inputs.Shot(ViewOf(Loaded(ColourPicture())))
+                   Using shot As Bitmap = Inputs.Shot(ViewOf(Ui.Loaded(ColourPicture())))
                        Assert.Equal(Color.Blue.ToArgb(), shot.GetPixel(3, 3).ToArgb())
                        Assert.Equal(Color.Red.ToArgb(), shot.GetPixel(12, 8).ToArgb())
                    End Using
@@ -44,7 +37,7 @@ Public Class ImageTests
     <Fact>
     Public Sub SaveImageWritesTheChosenFormat()
         Ui.Run(Sub()
-                   Dim form As Form_GS2_SAMPLE = Loaded(ColourPicture())
+                   Dim form As Form_GS2_SAMPLE = Ui.Loaded(ColourPicture())
                    Ui.WithDialogs(Sub() Ui.Click(form, "ButtonSaveImage"), Ui.Choose(Inputs.PathOf("saved.tif")))
                    Ui.WithDialogs(Sub() Ui.Click(form, "ButtonSaveImage"), Ui.Choose(Inputs.PathOf("saved.raw")))
                    Using tif As New Bitmap(Inputs.PathOf("saved.tif"))
@@ -64,7 +57,7 @@ Public Class ImageTests
     <InlineData("plain.xyz", "ERR_APEX_NOT_SUPPORT")>
     Public Sub SaveImageThatTheFormatCantTakeTellsToSaveAsRaw(name As String, code As String)
         Ui.Run(Sub()
-                   Dim form As Form_GS2_SAMPLE = Loaded(ColourPicture())
+                   Dim form As Form_GS2_SAMPLE = Ui.Loaded(ColourPicture())
                    Ui.WithDialogs(Sub() Ui.Click(form, "ButtonSaveImage"), Ui.Choose(Inputs.PathOf(name)), AddressOf Ui.Note)
                    Assert.Equal($"ライブラリが例外を発行しました。code={code} func=SaveImageFile" & vbCrLf &
                                 "サポートされていない画像オブジェクトです。" & vbCrLf & "Raw 形式で保存してください。", Ui.Messages.Single())
@@ -75,7 +68,7 @@ Public Class ImageTests
     <Fact>
     Public Sub DisplaySizeButtonsZoomTheView()
         Ui.Run(Sub()
-                   Dim form As Form_GS2_SAMPLE = Loaded(Inputs.Picture("large.bmp", 400, 300, {New Point(5, 5)}))
+                   Dim form As Form_GS2_SAMPLE = Ui.Loaded(Inputs.Picture("large.bmp", 400, 300, {New Point(5, 5)}))
                    Dim view As FVIL.Forms.CFviImageView = ViewOf(form)
                    Dim magnifications As New List(Of Double)
                    For Each button As String In {"ButtonPlus", "ButtonMinus", "ButtonMinus", "ButtonMinus", "ButtonMinus", "ButtonMag1", "ButtonPlus", "ButtonPlus"}
@@ -99,13 +92,12 @@ Public Class ImageTests
     <Fact>
     Public Sub AscopeDrawsTheProfileUnderThePointer()
         Ui.Run(Sub()
-                   Dim form As Form_GS2_SAMPLE = Loaded(Inputs.Picture("scope.bmp", 60, 60, {New Point(5, 5)}))
+                   Dim form As Form_GS2_SAMPLE = Ui.Loaded(Inputs.Picture("scope.bmp", 60, 60, {New Point(5, 5)}))
                    Dim view As FVIL.Forms.CFviImageView = ViewOf(form)
                    Dim scope As CheckBox = Ui.Find(Of CheckBox)(form, "CheckBoxAscope")
-                   Dim move As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                    Dim profiled As Func(Of Boolean) =
                        Function()
-                           move.Invoke(view, {New MouseEventArgs(MouseButtons.None, 0, 10, 10, 0)})
+                           Ui.Mouse(view, "OnMouseMove", New Point(10, 10), MouseButtons.None)
                            Using shot As Bitmap = Inputs.Shot(view)
                                ' The row's profile, drawn in lime along the bottom, crosses every column.
                                Return Enumerable.Range(0, 60).Any(Function(y) shot.GetPixel(40, y).ToArgb() = Color.Lime.ToArgb())

@@ -10,8 +10,11 @@ Friend Module Inputs
         Return IO.Path.Combine(Folder, name)
     End Function
 
-    ''' <summary>A grey picture with the test shape's corner at each place, and its inverse at each inverted place.</summary>
-    Function Picture(name As String, width As Integer, height As Integer, places As Point(), Optional inverted As Point() = Nothing) As String
+    ''' <summary>
+    ''' A grey picture with the test shape's corner at each place, its inverse at each inverted place,
+    ''' and at each spoiled place the shape with a grey 2 x 2 spot at (5, 3) inside it.
+    ''' </summary>
+    Function Picture(name As String, width As Integer, height As Integer, places As Point(), Optional inverted As Point() = Nothing, Optional spoiled As Point() = Nothing) As String
         Using bmp As New Bitmap(width, height), g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.FromArgb(128, 128, 128))
             For Each p As Point In places
@@ -19,6 +22,10 @@ Friend Module Inputs
             Next
             For Each p As Point In If(inverted, {})
                 DrawShape(g, p, Brushes.White, Brushes.Black)
+            Next
+            For Each p As Point In If(spoiled, {})
+                DrawShape(g, p, Brushes.Black, Brushes.White)
+                g.FillRectangle(Brushes.Gray, p.X + 5, p.Y + 3, 2, 2)
             Next
             bmp.Save(PathOf(name), Imaging.ImageFormat.Bmp)
         End Using

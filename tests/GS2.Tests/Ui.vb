@@ -64,6 +64,7 @@ Friend Module Ui
                 If Date.Now - started > TimeSpan.FromSeconds(30) Then
                     ' A dialog that no handler closes would hold the test for ever.
                     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso Not before.Contains(o)).ToList()
+                        failure = New Exception($"nothing answered the dialog {f.Text}")
                         f.Close()
                     Next
                 End If
@@ -105,6 +106,36 @@ Friend Module Ui
         End If
         Return form
     End Function
+
+    ''' <summary>The main form in file mode with the picture loaded through LoadFile.</summary>
+    Function Loaded(path As String) As Form_GS2_SAMPLE
+        Dim form As Form_GS2_SAMPLE = OpenMain(AddressOf UseFile)
+        WithDialogs(Sub() Click(form, "buttonLoadImageFile"), Choose(path))
+        Return form
+    End Function
+
+    ''' <summary>Registers a pattern through パタン登録: a drag over the rectangle, and a right click on the mark if one is given.</summary>
+    Sub Register(form As Form, rect As Rectangle, Optional mark As Point? = Nothing)
+        WithDialogs(Sub() Click(form, "buttonSetPattern"),
+                    Sub(dialog)
+                        Dim view As Control = Find(Of FVIL.Forms.CFviImageView)(dialog, "cFviImageView1")
+                        Drag(view, rect.Location, New Point(rect.Right - 1, rect.Bottom - 1))
+                        If mark.HasValue Then Mouse(view, "OnMouseDown", mark.Value, MouseButtons.Right)
+                        Click(dialog, "buttonExec")
+                    End Sub)
+    End Sub
+
+    ''' <summary>A mouse event at a place in the control, as the user makes it.</summary>
+    Sub Mouse(view As Control, name As String, p As Point, Optional button As MouseButtons = MouseButtons.Left)
+        GetType(Control).GetMethod(name, Members).Invoke(view, {New MouseEventArgs(button, 1, p.X, p.Y, 0)})
+    End Sub
+
+    ''' <summary>A left drag from one place to another, both included.</summary>
+    Sub Drag(view As Control, from As Point, [to] As Point)
+        Mouse(view, "OnMouseDown", from)
+        Mouse(view, "OnMouseMove", [to])
+        Mouse(view, "OnMouseUp", [to])
+    End Sub
 
     ''' <summary>Answers the settings-file dialog with file mode: no camera.</summary>
     Sub UseFile(dialog As Form)
