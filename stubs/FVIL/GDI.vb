@@ -57,7 +57,6 @@ Namespace FVIL.GDI
     End Enum
 
     Public Enum TextAlign
-        ALIGN_LEFT
         ALIGN_CENTER
     End Enum
 
@@ -219,12 +218,9 @@ Namespace FVIL.GDI
         Public Property BkMode As BkMode
         Public Property Color As Color
 
+        ''' <summary>Centred on Position (ALIGN_CENTER).</summary>
         Friend Overrides Sub Draw(g As Graphics, mag As Double)
-            Using b As New SolidBrush(Color), format As New StringFormat
-                If Align = TextAlign.ALIGN_CENTER Then
-                    format.Alignment = StringAlignment.Center
-                    format.LineAlignment = StringAlignment.Center
-                End If
+            Using b As New SolidBrush(Color), format As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
                 g.DrawString(Text, SystemFonts.DefaultFont, b, CSng(Position.X * mag), CSng(Position.Y * mag), format)
             End Using
         End Sub
