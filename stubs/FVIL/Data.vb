@@ -110,13 +110,19 @@ Namespace FVIL.Data
         Friend Function GreyLevels() As Double()
             Dim grey(m_width * m_height - 1) As Double
             For i As Integer = 0 To grey.Length - 1
-                If m_channels = 1 Then
-                    grey(i) = m_pixels(i)
-                Else
-                    grey(i) = 0.114 * m_pixels(3 * i) + 0.587 * m_pixels(3 * i + 1) + 0.299 * m_pixels(3 * i + 2)
-                End If
+                grey(i) = GreyAt(i)
             Next
             Return grey
+        End Function
+
+        ''' <summary>Grey level of the pixel at index y * width + x.</summary>
+        Friend Function GreyAt(i As Integer) As Double
+            Return If(m_channels = 1, m_pixels(i), Luminance(m_pixels, 3 * i))
+        End Function
+
+        ''' <summary>Grey level of the blue, green, red bytes that start at index i.</summary>
+        Private Shared Function Luminance(bgr As Byte(), i As Integer) As Double
+            Return 0.114 * bgr(i) + 0.587 * bgr(i + 1) + 0.299 * bgr(i + 2)
         End Function
 
         Friend Sub FromBitmap(source As Bitmap, channels As Integer)
@@ -133,7 +139,7 @@ Namespace FVIL.Data
                         If channels = 3 Then
                             Array.Copy(row, 3 * x, m_pixels, 3 * (y * m_width + x), 3)
                         Else
-                            m_pixels(y * m_width + x) = CByte(Math.Round(0.114 * row(3 * x) + 0.587 * row(3 * x + 1) + 0.299 * row(3 * x + 2)))
+                            m_pixels(y * m_width + x) = CByte(Math.Round(Luminance(row, 3 * x)))
                         End If
                     Next
                 Next

@@ -94,13 +94,12 @@ Namespace FVIL.Forms
             Dim px As Integer = CInt(Math.Floor(m_pointer.X)), py As Integer = CInt(Math.Floor(m_pointer.Y))
             Dim w As Integer = m_image.m_width, h As Integer = m_image.m_height
             If px < 0 OrElse py < 0 OrElse px >= w OrElse py >= h Then Return
-            Dim grey As Double() = m_image.GreyLevels()
             Dim row(w - 1) As PointF, column(h - 1) As PointF
             For x As Integer = 0 To w - 1
-                row(x) = New PointF(CSng((x + 0.5) * mag), CSng(h * mag * (1 - grey(py * w + x) / 1020)))
+                row(x) = New PointF(CSng((x + 0.5) * mag), CSng(h * mag * (1 - m_image.GreyAt(py * w + x) / 1020)))
             Next
             For y As Integer = 0 To h - 1
-                column(y) = New PointF(CSng(w * mag * grey(y * w + px) / 1020), CSng((y + 0.5) * mag))
+                column(y) = New PointF(CSng(w * mag * m_image.GreyAt(y * w + px) / 1020), CSng((y + 0.5) * mag))
             Next
             Using p As New Pen(Color.Lime)
                 If w > 1 Then g.DrawLines(p, row)
