@@ -161,7 +161,7 @@ Public Class Form_GS2_SAMPLE
             Catch ex As FVIL.CFviException
                 MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Catch ex As Exception
-                MessageBox.Show(String.Format("ErrorCode={0}", m_video.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
 
         Else
@@ -232,7 +232,7 @@ Public Class Form_GS2_SAMPLE
         Catch ex As FVIL.CFviException
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
 
@@ -249,7 +249,7 @@ Public Class Form_GS2_SAMPLE
         Catch ex As FVIL.CFviException
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
     ' 露光時間設定
@@ -262,7 +262,7 @@ Public Class Form_GS2_SAMPLE
         Catch ex As FVIL.CFviException
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
     ' ロード
@@ -290,7 +290,7 @@ Public Class Form_GS2_SAMPLE
         Catch ex As FVIL.CFviException
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
 
         Form_BROWSEINI.UseFileFlg = True
@@ -352,10 +352,12 @@ Public Class Form_GS2_SAMPLE
         'パタン
         If FVIL.GSearch.CFviGSearch.CheckValidity(m_image) <> Data.ImageErrorCode.IMGERR_OK Then
             MessageBox.Show("入力画像が不正です", "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
         End If
 
         If FVIL.GSearch.CFviGSearch.CheckValidity(m_pattern) <> Data.ImageErrorCode.IMGERR_OK Then
             MessageBox.Show("パタン画像が不正です", "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
         End If
 
         ' Results are shown only when both the parameter setup and the search succeed.
@@ -462,7 +464,7 @@ Public Class Form_GS2_SAMPLE
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             fnGS2ParamSet = False
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             fnGS2ParamSet = False
         End Try
 
@@ -489,7 +491,7 @@ Public Class Form_GS2_SAMPLE
                                        MessageBoxButtons.OK, MessageBoxIcon.Hand)
             fnGS2Exec = False
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             fnGS2Exec = False
         End Try
 
@@ -632,7 +634,7 @@ Public Class Form_GS2_SAMPLE
         Catch ex As FVIL.CFviException
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
 
     End Sub
@@ -677,7 +679,7 @@ Public Class Form_GS2_SAMPLE
             MessageBox.Show(String.Format("ErrorCode={0}", ex.ErrorCode), "Error", _
                                         MessageBoxButtons.OK, MessageBoxIcon.Hand)
         Catch ex As Exception
-            MessageBox.Show("ErrorCode={0}" + m_video.ErrorCode, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(String.Format("ErrorCode={0}", m_video?.ErrorCode), "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
 
         End Try
 

@@ -99,6 +99,10 @@ Public Class CameraTests
                    Assert.Equal({"ErrorCode=ERR_FILE_NOT_FOUND"}, Ui.Messages)
                    Assert.True(form.Visible)
                    Assert.Null(Ui.Field(Of CFviVideo)(form, "m_video"))
+                   ' Grab One stays enabled; with no device its failure is reported, not thrown.
+                   Ui.Messages.Clear()
+                   Ui.WithDialogs(Sub() Ui.Click(form, "ButtonGrabOne"), AddressOf Ui.Note)
+                   Assert.Equal({"ErrorCode="}, Ui.Messages)
                End Sub)
     End Sub
 
