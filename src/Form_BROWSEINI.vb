@@ -7,9 +7,8 @@ Public Class Form_BROWSEINI
     Private Sub ButtonBrowse_Click(sender As Object, e As EventArgs) Handles ButtonBrowse.Click
         OpenFileDialog1.Filter = "iniファイル(*.ini;)|*.ini;"
         OpenFileDialog1.DefaultExt = "*.INI"
-        OpenFileDialog1.ShowDialog()
-        ' FileNames is empty after Cancel, so the typed path stays unchanged.
-        If OpenFileDialog1.FileNames.Length > 0 Then
+        ' FileNames keeps the earlier choice after Cancel, so only OK replaces the typed path.
+        If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             TextBoxPath.Text = OpenFileDialog1.FileName
         End If
 
@@ -20,11 +19,11 @@ Public Class Form_BROWSEINI
         ' Accepts any non-empty text or the no-camera option; the path is not checked to exist.
         If strIniFilePath.Length > 0 Or UseFileFlg Then
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.Close()
         Else
+            ' The dialog stays open so that the user can make a choice.
             MessageBox.Show("カメラ設定ファイルを選択してください。", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
-        ' Closes in both branches, so a missing choice ends the dialog without an OK result.
-        Me.Close()
     End Sub
 
     Private Sub CheckBoxUseFile_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxUseFile.CheckedChanged

@@ -40,10 +40,16 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub NeitherPathNorFileModeShowsTheErrorAndCloses()
+    Public Sub NeitherPathNorFileModeShowsTheErrorAndKeepsTheDialogOpen()
         Ui.Run(Sub()
-                   Dim form As Form_GS2_SAMPLE = Ui.OpenMain(Sub(dialog) Ui.Click(dialog, "ButtonOK"), AddressOf Ui.Note)
+                   Dim form As Form_GS2_SAMPLE = Ui.OpenMain(
+                       Sub(dialog)
+                           Ui.Click(dialog, "ButtonOK")
+                           Assert.True(dialog.Visible)
+                           dialog.Close()
+                       End Sub, AddressOf Ui.Note)
                    Assert.Equal({"カメラ設定ファイルを選択してください。"}, Ui.Messages)
+                   ' Closing the dialog without a choice ends the program.
                    Assert.True(form.IsDisposed)
                End Sub)
     End Sub
