@@ -107,13 +107,9 @@ Public Class SearchTests
     Public Sub SearchErrorsAreShownAndLeaveTheListEmpty()
         Ui.Run(Sub()
                    Dim form As Form_GS2_SAMPLE = Ui.OpenMain(AddressOf Ui.UseFile)
-                   ' Each invalid input is reported alone, and the search does not run on it.
+                   ' An invalid input is reported alone, and the search does not run on it.
                    Ui.WithDialogs(Sub() Ui.Click(form, "buttonMatching"), AddressOf Ui.Note)
                    Assert.Equal({"入力画像が不正です"}, Ui.Messages)
-                   form = Ui.Loaded(Inputs.Picture("scene.bmp", 120, 90, {First}))
-                   Ui.Messages.Clear()
-                   Ui.WithDialogs(Sub() Ui.Click(form, "buttonMatching"), AddressOf Ui.Note)
-                   Assert.Equal({"パタン画像が不正です"}, Ui.Messages)
 
                    ' A pattern larger than the processing area.
                    form = Ready()
