@@ -7,7 +7,7 @@ Public Class Form_BROWSEINI
     Private Sub ButtonBrowse_Click(sender As Object, e As EventArgs) Handles ButtonBrowse.Click
         OpenFileDialog1.Filter = "iniファイル(*.ini;)|*.ini;"
         OpenFileDialog1.DefaultExt = "*.INI"
-        ' FileNames keeps the earlier choice after Cancel, so only OK replaces the typed path.
+        ' Only OK takes the chosen file, so Cancel leaves the typed path as it is.
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             TextBoxPath.Text = OpenFileDialog1.FileName
         End If
