@@ -26,7 +26,7 @@ Public Class Form_GS2_SAMPLE
     Dim m_timer As FVIL.CFviTimeCounter = New FVIL.CFviTimeCounter
 
     ''' iniフォーム
-    Public formBroseIni As Form_BROWSEINI = New Form_BROWSEINI
+    Public formBrowseIni As Form_BROWSEINI = New Form_BROWSEINI
     '''ini設定ファイルパス
     Public m_strIniFilePath As String
 
@@ -121,7 +121,6 @@ Public Class Form_GS2_SAMPLE
     End Sub
 
     Private Sub fnSetIniFile()
-        Dim formBroseIni As New Form_BROWSEINI
         m_strIniFilePath = ""
         ' iniファイルの指定
         If Form_BROWSEINI.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -182,7 +181,7 @@ Public Class Form_GS2_SAMPLE
     Private Sub ButtonGrabOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGrabOne.Click
         Try
             m_overlay.Figures.Clear()
-            formBroseIni.UseFileFlg = False
+            formBrowseIni.UseFileFlg = False
 
             ' 入力画像情報を変更
             m_video.ChangeImageSize(m_image)
