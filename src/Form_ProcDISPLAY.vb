@@ -11,7 +11,7 @@ Public Class Form_ProcDISPLAY
     Private m_point_X As Double
     Private m_point_Y As Double
 
-    Private m_flag As Boolean
+    Private m_pattern_mode As Boolean
 
     ' ウィンドウ生成時
     Private Sub Form_ProcDISPLAY_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -36,13 +36,13 @@ Public Class Form_ProcDISPLAY
     End Sub
 
     Public Sub Set_OverlayPattern()
-        Me.m_flag = True
+        Me.m_pattern_mode = True
         cFviImageView1.Display.OverlayPatternRegist.Active = True
         cFviImageView1.Refresh()
     End Sub
 
     Public Sub Set_OverlayProc()
-        Me.m_flag = False
+        Me.m_pattern_mode = False
         cFviImageView1.Display.OverlayProcarea.Active = True
         cFviImageView1.Refresh()
     End Sub
@@ -50,11 +50,11 @@ Public Class Form_ProcDISPLAY
     ' 設定
     Private Sub buttonExec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles buttonExec.Click
 
-        ' m_flag is False unless Set_OverlayPattern ran.
-        If m_flag Then
+        ' m_pattern_mode is False unless Set_OverlayPattern ran.
+        If m_pattern_mode Then
             ' If the centre mark is still where it was when the form loaded, the user never moved
             ' it, so the rectangle's start corner becomes the pattern centre.
-            If CDbl(m_point_X) = cFviImageView1.Display.OverlayPatternRegist.CenterMark.X And CDbl(m_point_Y) = cFviImageView1.Display.OverlayPatternRegist.CenterMark.Y Then
+            If m_point_X = cFviImageView1.Display.OverlayPatternRegist.CenterMark.X And m_point_Y = cFviImageView1.Display.OverlayPatternRegist.CenterMark.Y Then
                 cFviImageView1.Display.OverlayPatternRegist.CenterMark.X = cFviImageView1.Display.OverlayPatternRegist.RegistRect.St.X
                 cFviImageView1.Display.OverlayPatternRegist.CenterMark.Y = cFviImageView1.Display.OverlayPatternRegist.RegistRect.St.Y
             End If
