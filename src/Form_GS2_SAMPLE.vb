@@ -236,7 +236,7 @@ Public Class Form_GS2_SAMPLE
     End Sub
 
     ' トリガー設定
-    Private Sub ComboBoxTrigger_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxTrigger.SelectedIndexChanged, ComboBoxTrigger.SelectedIndexChanged
+    Private Sub ComboBoxTrigger_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxTrigger.SelectedIndexChanged
         Try
             If m_flgVideoOpened = True Then
                 m_video.Trigger = ComboBoxTrigger.SelectedIndex
@@ -252,7 +252,7 @@ Public Class Form_GS2_SAMPLE
         End Try
     End Sub
     ' 露光時間設定
-    Private Sub ExposureValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownExposure.ValueChanged, NumericUpDownExposure.ValueChanged
+    Private Sub ExposureValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownExposure.ValueChanged
         Try
             If m_flgVideoOpened = True Then
                 ' The control's range of 1 to 3276750 always fits in UInt32.
@@ -775,7 +775,7 @@ Public Class Form_GS2_SAMPLE
         Handles CheckBoxAscope.CheckedChanged
 
         ' Any state other than Unchecked, including Indeterminate, turns the scope on.
-        If (CheckBoxAscope.CheckState) <> 0 Then
+        If CheckBoxAscope.CheckState <> CheckState.Unchecked Then
             CFviImageView1.Display.OverlayAscope.Enable = True
             CFviImageView1.Display.OverlayAscope.Active = True
         Else
