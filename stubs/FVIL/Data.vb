@@ -183,11 +183,10 @@ Namespace FVIL.Data
             Dim y0 As Integer = Math.Max(0, CInt(Math.Floor(rect.St.Y)))
             Dim x1 As Integer = Math.Max(x0, Math.Min(image.m_width, CInt(Math.Floor(rect.Ed.X))))
             Dim y1 As Integer = Math.Max(y0, Math.Min(image.m_height, CInt(Math.Floor(rect.Ed.Y))))
-            Dim grey As Double() = image.GreyLevels()
             Allocate(x1 - x0, y1 - y0, 1)
             For y As Integer = 0 To m_height - 1
                 For x As Integer = 0 To m_width - 1
-                    m_pixels(y * m_width + x) = CByte(Math.Round(grey((y0 + y) * image.m_width + x0 + x)))
+                    m_pixels(y * m_width + x) = CByte(Math.Round(image.GreyAt((y0 + y) * image.m_width + x0 + x)))
                 Next
             Next
             m_mask = New Boolean(m_pixels.Length - 1) {}
